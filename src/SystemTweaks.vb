@@ -1,0 +1,3 @@
+Public Class SystemTweaks
+
+End Class
