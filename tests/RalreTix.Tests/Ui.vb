@@ -64,6 +64,27 @@ Friend Module Ui
         Loop
     End Sub
 
+    ''' <summary>
+    ''' Runs action inside a message loop on form, as the program's own loop runs, until the loop
+    ''' ends as it does when the program exits; False when the seconds ran out first.
+    ''' </summary>
+    Public Function RunUntilExit(ByVal form As Form, ByVal action As Action, Optional ByVal seconds As Integer = 60) As Boolean
+        Dim exited As Boolean = True
+        Dim limit As New System.Windows.Forms.Timer With {.Interval = seconds * 1000}
+        AddHandler limit.Tick, Sub()
+                                   exited = False
+                                   limit.Stop()
+                                   form.Close()
+                               End Sub
+        form.BeginInvoke(Sub()
+                             limit.Start()
+                             action()
+                         End Sub)
+        Application.Run(form)
+        limit.Dispose()
+        Return exited
+    End Function
+
     Public Function Calls() As String
         Return If(IO.File.Exists(CallsLog), IO.File.ReadAllText(CallsLog), "")
     End Function
@@ -78,11 +99,11 @@ Friend Class Answers
     Private ReadOnly seen As New List(Of String)
     Private ReadOnly labels As New Dictionary(Of Form, String)
     Private ReadOnly choose As Func(Of String, String)
-    Private ReadOnly poll As Timer
+    Private ReadOnly poll As Threading.Timer
 
     Public Sub New(Optional ByVal choose As Func(Of String, String) = Nothing)
         Me.choose = If(choose, Function(text As String) "OK")
-        poll = New Timer(AddressOf Answer, Nothing, 300, 300)
+        poll = New Threading.Timer(AddressOf Answer, Nothing, 300, 300)
     End Sub
 
     Public ReadOnly Property Texts As String()
