@@ -492,32 +492,32 @@ Public Class Tuner
             ' 647168000 is 617.1875 * 1048576, the CDT default size in MB. num3 holds that value
             ' after Convert.ToInt32, i.e. 617, so CInt(num3 * 1048576) here is 646971392.
             If GetFileSize(Combo4 & "myfile2") <> 647168000 Then
-                CommandsCDT(2) = "fsutil file createnew " & Combo4 & "myfile " & CInt(num3 * 1048576)
+                CommandsCDT(2) = "fsutil file createnew " & Combo4 & "myfile2 " & CInt(num3 * 1048576)
             Else
                 CommandsCDT(2) = "cmd /c"
             End If
         Else
-            CommandsCDT(2) = "fsutil file createnew " & Combo4 & "myfile " & CInt(num3 * 1048576)
+            CommandsCDT(2) = "fsutil file createnew " & Combo4 & "myfile2 " & CInt(num3 * 1048576)
         End If
         If IO.File.Exists(Combo4 & "myfile3") = True Then
             If GetFileSize(Combo4 & "myfile3") <> 647168000 Then
-                CommandsCDT(3) = "fsutil file createnew " & Combo4 & "myfile " & CInt(num3 * 1048576)
+                CommandsCDT(3) = "fsutil file createnew " & Combo4 & "myfile3 " & CInt(num3 * 1048576)
             Else
                 CommandsCDT(3) = "cmd /c"
             End If
         Else
-            CommandsCDT(3) = "fsutil file createnew " & Combo4 & "myfile " & CInt(num3 * 1048576)
+            CommandsCDT(3) = "fsutil file createnew " & Combo4 & "myfile3 " & CInt(num3 * 1048576)
         End If
         If IO.File.Exists(Combo4 & "myfile4") = True Then
             ' 1941504000 is three times 647168000. The 3145728 multiplier is 3 MiB per MB of num3,
             ' so num3 must stay at or below 682 to avoid Integer overflow.
             If GetFileSize(Combo4 & "myfile4") <> 1941504000 Then
-                CommandsCDT(4) = "fsutil file createnew " & Combo4 & "myfile " & CInt(num3 * 3145728)
+                CommandsCDT(4) = "fsutil file createnew " & Combo4 & "myfile4 " & CInt(num3 * 3145728)
             Else
                 CommandsCDT(4) = "cmd /c"
             End If
         Else
-            CommandsCDT(4) = "fsutil file createnew " & Combo4 & "myfile " & CInt(num3 * 3145728)
+            CommandsCDT(4) = "fsutil file createnew " & Combo4 & "myfile4 " & CInt(num3 * 3145728)
         End If
         CommandsCDT(5) = "cmd /c copy /y " & Combo4 & "myfile4 " & Combo3
         CommandsCDT(6) = "cmd /c copy /y " & Combo3 & "myfile4 " & Combo4

@@ -1,7 +1,7 @@
 Imports RalreTix.My
 
 ''' <summary>The tweaks, through Tuner's own handlers, with the stand-ins of stubs/.</summary>
-Public Class TweakTests
+Partial Public Class TweakTests
     Implements IDisposable
     Private ReadOnly started As New List(Of Process)
 
@@ -107,7 +107,7 @@ Public Class TweakTests
                    tuner.ComboBox2.SelectedIndex = 0
                    tuner.CheckBox3.Checked = True
                    Dim superPi As Process = Start(IO.Path.Combine(Ui.Stubs, "super_pi_mod"))
-                   Assert.True(Ui.RunUntilExit(tuner, AddressOf tuner.Button3.PerformClick))
+                   Assert.True(Ui.RunLoop(tuner, AddressOf tuner.Button3.PerformClick))
                    Assert.Equal(ProcessPriorityClass.RealTime, Priority(superPi))
                End Sub)
     End Sub
@@ -159,5 +159,11 @@ Public Class TweakTests
         For Each benchmark As Process In started
             benchmark.Kill()
         Next
+        For Each folder As String In partitions
+            IO.Directory.Delete(folder, True)
+        Next
+        ' The temporary partitions were added to the drive lists, whose saved indexes must stay valid.
+        MySettings.Default.SPiPartDrive = 0
+        MySettings.Default.SecPartDrive = 0
     End Sub
 End Class

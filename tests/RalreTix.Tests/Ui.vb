@@ -65,24 +65,28 @@ Friend Module Ui
     End Sub
 
     ''' <summary>
-    ''' Runs action inside a message loop on form, as the program's own loop runs, until the loop
-    ''' ends as it does when the program exits; False when the seconds ran out first.
+    ''' Runs action inside a message loop on form, as the program's own loop runs, until the program
+    ''' exits, or until done holds, when given, and the user ends the program; False when the
+    ''' seconds ran out first.
     ''' </summary>
-    Public Function RunUntilExit(ByVal form As Form, ByVal action As Action, Optional ByVal seconds As Integer = 60) As Boolean
-        Dim exited As Boolean = True
-        Dim limit As New System.Windows.Forms.Timer With {.Interval = seconds * 1000}
-        AddHandler limit.Tick, Sub()
-                                   exited = False
-                                   limit.Stop()
-                                   form.Close()
+    Public Function RunLoop(ByVal form As Form, ByVal action As Action, Optional ByVal done As Func(Of Boolean) = Nothing, Optional ByVal seconds As Integer = 60) As Boolean
+        Dim deadline As Date = Now.AddSeconds(seconds)
+        Dim ended As Boolean = True
+        Dim check As New System.Windows.Forms.Timer With {.Interval = 100}
+        AddHandler check.Tick, Sub()
+                                   ended = Now < deadline
+                                   If Not ended OrElse (done IsNot Nothing AndAlso done()) Then
+                                       check.Stop()
+                                       Application.Exit()
+                                   End If
                                End Sub
         form.BeginInvoke(Sub()
-                             limit.Start()
+                             check.Start()
                              action()
                          End Sub)
         Application.Run(form)
-        limit.Dispose()
-        Return exited
+        check.Dispose()
+        Return ended
     End Function
 
     Public Function Calls() As String
