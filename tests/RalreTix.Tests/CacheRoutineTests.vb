@@ -9,6 +9,7 @@ Partial Public Class TweakTests
     Private ReadOnly partitions As New List(Of String)
     Private wazza As String
     Private superPi As String
+    Private beeping As Boolean
 
     Private Function RoutineTuner(ByVal method As Integer, ByVal size As Integer) As Tuner
         Dim root As String = IO.Path.Combine(IO.Path.GetTempPath(), "partitions" & Guid.NewGuid().ToString("N"))
@@ -22,6 +23,15 @@ Partial Public Class TweakTests
         tuner.NumericUpDown3.Value = size
         Start(IO.Path.Combine(Ui.Stubs, "super_pi_mod"))
         Return tuner
+    End Function
+
+    ''' <summary>OK to each prompt; the last stays open long enough for Timer1 to beep, and whether it runs is kept.</summary>
+    Private Function WhileBeeping(ByVal tuner As Tuner, ByVal text As String) As String
+        If text = Last Then
+            Threading.Thread.Sleep(1500)
+            beeping = tuner.Timer1.Enabled
+        End If
+        Return "OK"
     End Function
 
     Private Shared Function Size(ByVal file As String) As Long
@@ -73,14 +83,9 @@ Partial Public Class TweakTests
         Ui.Run(Sub()
                    Dim tuner As Tuner = RoutineTuner(2, 1)
                    Dim firstFiles As Boolean = False
-                   Dim beeping As Boolean = False
                    Using answers As New Answers(Function(text)
                                                     If text = Prepare Then firstFiles = IO.File.Exists(wazza & "myfile3") And Not IO.File.Exists(wazza & "myfile4")
-                                                    If text = Last Then
-                                                        Threading.Thread.Sleep(1500)
-                                                        beeping = tuner.Timer1.Enabled
-                                                    End If
-                                                    Return "OK"
+                                                    Return WhileBeeping(tuner, text)
                                                 End Function)
                        Assert.True(Ui.RunLoop(tuner, AddressOf tuner.Button3.PerformClick, Function() answers.Texts.Length = 2 And Not tuner.Timer1.Enabled And Not tuner.BackgroundWorker2.IsBusy))
                        Assert.Equal({Prepare, Last}, answers.Texts)
@@ -98,14 +103,7 @@ Partial Public Class TweakTests
         Ui.Run(Sub()
                    Dim tuner As Tuner = RoutineTuner(3, 1)
                    tuner.CheckBox3.Checked = True
-                   Dim beeping As Boolean = False
-                   Using answers As New Answers(Function(text)
-                                                    If text = Last Then
-                                                        Threading.Thread.Sleep(1500)
-                                                        beeping = tuner.Timer1.Enabled
-                                                    End If
-                                                    Return "OK"
-                                                End Function)
+                   Using answers As New Answers(Function(text) WhileBeeping(tuner, text))
                        Assert.True(Ui.RunLoop(tuner, AddressOf tuner.Button3.PerformClick))
                        Assert.Equal({Prepare, Last}, answers.Texts)
                    End Using
