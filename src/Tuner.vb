@@ -6,7 +6,7 @@ Imports System.Runtime.InteropServices
 
 
 Public Class Tuner
-    Private Const SW_HIDE = 2
+    Private Const SW_HIDE = 0
     Dim hWnd As Integer
     Public Declare Function NtBeep Lib "kernel32" Alias "Beep" _
      (ByVal FreqHz As Integer, _
@@ -208,10 +208,9 @@ Public Class Tuner
 
     End Function
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
-        FolderBrowserDialog1.ShowDialog()
-        ' The existence check uses the file name alone, resolved against the current directory,
-        ' while the save goes to the selected folder.
-        If Not My.Computer.FileSystem.FileExists(TextBox1.Text + ".jpg") And Not My.Computer.FileSystem.FileExists(TextBox1.Text + ".png") Then
+        If FolderBrowserDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
+        ' The existence check looks in the selected folder, where the save goes.
+        If Not My.Computer.FileSystem.FileExists(FolderBrowserDialog1.SelectedPath & "\" & TextBox1.Text + ".jpg") And Not My.Computer.FileSystem.FileExists(FolderBrowserDialog1.SelectedPath & "\" & TextBox1.Text + ".png") Then
             ' The form is hidden for one second so it does not appear in the capture. Only the
             ' primary screen's bounds are captured.
             Me.Hide()
@@ -224,6 +223,8 @@ Public Class Tuner
             Else
                 bmpScreenShot.Save(FolderBrowserDialog1.SelectedPath & "\" & TextBox1.Text & ".png", ImageFormat.Png)
             End If
+            gShot.Dispose()
+            bmpScreenShot.Dispose()
             Me.Show()
             ' The next default name uses dots because colons are not allowed in file names. "hh"
             ' is a 12-hour clock.
@@ -235,7 +236,7 @@ Public Class Tuner
     Private Sub Tuner_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Core indexes run from 0 to ProcessorCount - 1; 4 cores allow 0..3. The maximum must be
         ' set before the saved value is restored, because NumericUpDown.Value throws when it is
-        ' outside Minimum..Maximum.
+        ' outside Minimum..Maximum. A saved core beyond it, as after Limit Cores, is lowered to it.
         NumericUpDown1.Maximum = Environment.ProcessorCount - 1
         NumericUpDown2.Maximum = Environment.ProcessorCount - 1
         Label16.Text = Environment.ProcessorCount & " Cores"
@@ -254,9 +255,8 @@ Public Class Tuner
         CheckBox1.Checked = My.Settings.PiFastAffinityBox
         CheckBox2.Checked = My.Settings.SPiAffinityBox
         CheckBox3.Checked = My.Settings.CloseProgramBox
-        NumericUpDown1.Value = My.Settings.PiFastAffinity
-        NumericUpDown2.Value = My.Settings.SPiAffinity
-        NumericUpDown3.Value = My.Settings.WazzaSize
+        NumericUpDown1.Value = Math.Min(My.Settings.PiFastAffinity, NumericUpDown1.Maximum)
+        NumericUpDown2.Value = Math.Min(My.Settings.SPiAffinity, NumericUpDown2.Maximum)
         NumericUpDown4.Value = My.Settings.CSPNum
         CheckBox4.Checked = My.Settings.CSP
         ' The stabilization option depends on the close option; CheckBox3_CheckedChanged keeps the
@@ -268,12 +268,13 @@ Public Class Tuner
         End If
         ComboBox1.SelectedIndex = My.Settings.SSFormat
         ' The saved indexes assume the same drive list as the last run. An index beyond the
-        ' current number of drives throws.
-        ComboBox3.SelectedIndex = My.Settings.SPiPartDrive
-        ComboBox4.SelectedIndex = My.Settings.SecPartDrive
+        ' current number of drives keeps the first drive.
+        If My.Settings.SPiPartDrive < ComboBox3.Items.Count Then ComboBox3.SelectedIndex = My.Settings.SPiPartDrive
+        If My.Settings.SecPartDrive < ComboBox4.Items.Count Then ComboBox4.SelectedIndex = My.Settings.SecPartDrive
         ' Setting this index raises SelectedIndexChanged. For indexes 1 to 3, that resets
-        ' NumericUpDown3 to its method default and replaces the WazzaSize restored above.
+        ' NumericUpDown3 to its method default, so the saved WazzaSize is restored after it.
         ComboBox2.SelectedIndex = My.Settings.WazzaMethod
+        NumericUpDown3.Value = My.Settings.WazzaSize
         CheckBox5.Checked = My.Settings.TaskMgr
         CheckBox6.Checked = My.Settings.explorer
         TabControl1.SelectedIndex = My.Settings.SaveTab
@@ -403,8 +404,8 @@ Public Class Tuner
     End Sub
 
     Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
-        OpenFileDialog1.ShowDialog()
-        ' A cancelled dialog keeps the default "CPU-Z" name, and that name is stored as the path.
+        ' A cancelled dialog keeps the stored path.
+        If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
         My.Settings.CPUZPath = OpenFileDialog1.FileName
     End Sub
 
@@ -430,16 +431,18 @@ Public Class Tuner
     Dim CommandsWaz(3) As String
     Dim Combo4 As String
     Dim Combo3 As String
-    Dim num3 As Integer
+    Dim num3 As Long
     Dim CommandsCDT(14) As String
     Dim Commands(14) As String
 
     Private Sub BackgroundWorker1_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
         Dim CommandsWaz(3) As String
         If IO.File.Exists(Combo4 & "myfile") = True Then
-            ' num3 is in MB and 1048576 is one MiB, so 32 becomes 33554432 bytes. The product is
-            ' Integer arithmetic, so num3 must stay at or below 2047 or it overflows.
+            ' num3 is in MB and 1048576 is one MiB, so 32 becomes 33554432 bytes. num3 is a Long,
+            ' so the product does not overflow. A file of another size is deleted, as fsutil
+            ' createnew refuses an existing file.
             If GetFileSize(Combo4 & "myfile") <> num3 * 1048576 Then
+                IO.File.Delete(Combo4 & "myfile")
                 CommandsWaz(0) = "fsutil file createnew " & Combo4 & "myfile " & num3 * 1048576
             Else
                 ' "cmd /c" does nothing but keeps the slot, so the step count and progress stay
@@ -480,44 +483,47 @@ Public Class Tuner
             CommandsCDT(0) = "cmd /c mkdir " & Combo4 & "Wazza"
         End If
         If IO.File.Exists(Combo4 & "myfile") = True Then
-            If GetFileSize(Combo4 & "myfile") <> CInt(num3 * 1048576) Then
-                CommandsCDT(1) = "fsutil file createnew " & Combo4 & "myfile " & CInt(num3 * 1048576)
+            If GetFileSize(Combo4 & "myfile") <> CLng(num3 * 1048576) Then
+                IO.File.Delete(Combo4 & "myfile")
+                CommandsCDT(1) = "fsutil file createnew " & Combo4 & "myfile " & CLng(num3 * 1048576)
             Else
                 CommandsCDT(1) = "cmd /c"
             End If
         Else
-            CommandsCDT(1) = "fsutil file createnew " & Combo4 & "myfile " & CInt(num3 * 1048576)
+            CommandsCDT(1) = "fsutil file createnew " & Combo4 & "myfile " & CLng(num3 * 1048576)
         End If
         If IO.File.Exists(Combo4 & "myfile2") = True Then
             ' 647168000 is 617.1875 * 1048576, the CDT default size in MB. num3 holds that value
-            ' after Convert.ToInt32, i.e. 617, so CInt(num3 * 1048576) here is 646971392.
+            ' after Convert.ToInt32, i.e. 617, so CLng(num3 * 1048576) here is 646971392.
             If GetFileSize(Combo4 & "myfile2") <> 647168000 Then
-                CommandsCDT(2) = "fsutil file createnew " & Combo4 & "myfile2 " & CInt(num3 * 1048576)
+                IO.File.Delete(Combo4 & "myfile2")
+                CommandsCDT(2) = "fsutil file createnew " & Combo4 & "myfile2 " & CLng(num3 * 1048576)
             Else
                 CommandsCDT(2) = "cmd /c"
             End If
         Else
-            CommandsCDT(2) = "fsutil file createnew " & Combo4 & "myfile2 " & CInt(num3 * 1048576)
+            CommandsCDT(2) = "fsutil file createnew " & Combo4 & "myfile2 " & CLng(num3 * 1048576)
         End If
         If IO.File.Exists(Combo4 & "myfile3") = True Then
             If GetFileSize(Combo4 & "myfile3") <> 647168000 Then
-                CommandsCDT(3) = "fsutil file createnew " & Combo4 & "myfile3 " & CInt(num3 * 1048576)
+                IO.File.Delete(Combo4 & "myfile3")
+                CommandsCDT(3) = "fsutil file createnew " & Combo4 & "myfile3 " & CLng(num3 * 1048576)
             Else
                 CommandsCDT(3) = "cmd /c"
             End If
         Else
-            CommandsCDT(3) = "fsutil file createnew " & Combo4 & "myfile3 " & CInt(num3 * 1048576)
+            CommandsCDT(3) = "fsutil file createnew " & Combo4 & "myfile3 " & CLng(num3 * 1048576)
         End If
         If IO.File.Exists(Combo4 & "myfile4") = True Then
-            ' 1941504000 is three times 647168000. The 3145728 multiplier is 3 MiB per MB of num3,
-            ' so num3 must stay at or below 682 to avoid Integer overflow.
+            ' 1941504000 is three times 647168000. The 3145728 multiplier is 3 MiB per MB of num3.
             If GetFileSize(Combo4 & "myfile4") <> 1941504000 Then
-                CommandsCDT(4) = "fsutil file createnew " & Combo4 & "myfile4 " & CInt(num3 * 3145728)
+                IO.File.Delete(Combo4 & "myfile4")
+                CommandsCDT(4) = "fsutil file createnew " & Combo4 & "myfile4 " & CLng(num3 * 3145728)
             Else
                 CommandsCDT(4) = "cmd /c"
             End If
         Else
-            CommandsCDT(4) = "fsutil file createnew " & Combo4 & "myfile4 " & CInt(num3 * 3145728)
+            CommandsCDT(4) = "fsutil file createnew " & Combo4 & "myfile4 " & CLng(num3 * 3145728)
         End If
         CommandsCDT(5) = "cmd /c copy /y " & Combo4 & "myfile4 " & Combo3
         CommandsCDT(6) = "cmd /c copy /y " & Combo3 & "myfile4 " & Combo4
@@ -529,7 +535,7 @@ Public Class Tuner
         CommandsCDT(12) = "cmd /c copy /y " & Combo4 & "myfile4 " & Combo3
         CommandsCDT(13) = "cmd /c copy /y " & Combo4 & "myfile4 " & Combo3
         CommandsCDT(14) = "cmd /c copy /y " & Combo4 & "myfile4 " & Combo3
-        ProgressBar1.Maximum = CommandsCDT.Count
+        Me.Invoke(Sub() ProgressBar1.Maximum = CommandsCDT.Count)
         Dim count As Integer = 0
         For index As Integer = 0 To CommandsCDT.Count - 1
             ' In the CDT routines the prompt comes before step 4, after the folder and the first
@@ -561,40 +567,44 @@ Public Class Tuner
             Commands(1) = "cmd /c mkdir " & Combo4 & "Wazza2"
         End If
         If IO.File.Exists(Combo4 & "Wazza\myfile") = True Then
-            If GetFileSize(Combo4 & "Wazza\myfile") <> CInt(num3 * 1048576) Then
-                Commands(2) = "fsutil file createnew " & Combo4 & "Wazza\myfile " & CInt(num3 * 1048576)
+            If GetFileSize(Combo4 & "Wazza\myfile") <> CLng(num3 * 1048576) Then
+                IO.File.Delete(Combo4 & "Wazza\myfile")
+                Commands(2) = "fsutil file createnew " & Combo4 & "Wazza\myfile " & CLng(num3 * 1048576)
             Else
                 Commands(2) = "cmd /c"
             End If
         Else
-            Commands(2) = "fsutil file createnew " & Combo4 & "Wazza\myfile " & CInt(num3 * 1048576)
+            Commands(2) = "fsutil file createnew " & Combo4 & "Wazza\myfile " & CLng(num3 * 1048576)
         End If
         If IO.File.Exists(Combo4 & "Wazza\myfile2") = True Then
-            If GetFileSize(Combo4 & "Wazza\myfile2") <> CInt(num3 * 1048576) Then
-                Commands(3) = "fsutil file createnew " & Combo4 & "Wazza\myfile2 " & CInt(num3 * 1048576)
+            If GetFileSize(Combo4 & "Wazza\myfile2") <> CLng(num3 * 1048576) Then
+                IO.File.Delete(Combo4 & "Wazza\myfile2")
+                Commands(3) = "fsutil file createnew " & Combo4 & "Wazza\myfile2 " & CLng(num3 * 1048576)
             Else
                 Commands(3) = "cmd /c"
             End If
         Else
-            Commands(3) = "fsutil file createnew " & Combo4 & "Wazza\myfile2 " & CInt(num3 * 1048576)
+            Commands(3) = "fsutil file createnew " & Combo4 & "Wazza\myfile2 " & CLng(num3 * 1048576)
         End If
         If IO.File.Exists(Combo4 & "Wazza\myfile3") = True Then
-            If GetFileSize(Combo4 & "Wazza\myfile3") <> CInt(num3 * 1048576) Then
-                Commands(4) = "fsutil file createnew " & Combo4 & "Wazza\myfile3 " & CInt(num3 * 1048576)
+            If GetFileSize(Combo4 & "Wazza\myfile3") <> CLng(num3 * 1048576) Then
+                IO.File.Delete(Combo4 & "Wazza\myfile3")
+                Commands(4) = "fsutil file createnew " & Combo4 & "Wazza\myfile3 " & CLng(num3 * 1048576)
             Else
                 Commands(4) = "cmd /c"
             End If
         Else
-            Commands(4) = "fsutil file createnew " & Combo4 & "Wazza\myfile3 " & CInt(num3 * 1048576)
+            Commands(4) = "fsutil file createnew " & Combo4 & "Wazza\myfile3 " & CLng(num3 * 1048576)
         End If
         If IO.File.Exists(Combo4 & "Wazza\myfile4") = True Then
-            If GetFileSize(Combo4 & "Wazza\myfile4") <> CInt(num3 * 3145728) Then
-                Commands(5) = "fsutil file createnew " & Combo4 & "Wazza\myfile4 " & CInt(num3 * 3145728)
+            If GetFileSize(Combo4 & "Wazza\myfile4") <> CLng(num3 * 3145728) Then
+                IO.File.Delete(Combo4 & "Wazza\myfile4")
+                Commands(5) = "fsutil file createnew " & Combo4 & "Wazza\myfile4 " & CLng(num3 * 3145728)
             Else
                 Commands(5) = "cmd /c"
             End If
         Else
-            Commands(5) = "fsutil file createnew " & Combo4 & "Wazza\myfile4 " & CInt(num3 * 3145728)
+            Commands(5) = "fsutil file createnew " & Combo4 & "Wazza\myfile4 " & CLng(num3 * 3145728)
         End If
         ' xcopy /e copies subfolders including empty ones, /i treats the destination as a folder,
         ' and /h includes hidden and system files.
@@ -607,7 +617,7 @@ Public Class Tuner
         Commands(12) = "cmd /c xcopy /y " & Combo3 & "Wazza " & Combo4 & "Wazza /e /i /h"
         Commands(13) = "cmd /c xcopy /y " & Combo3 & "Wazza " & Combo4 & "Wazza /e /i /h"
         Commands(14) = "cmd /c xcopy /y " & Combo3 & "Wazza " & Combo4 & "Wazza /e /i /h"
-        ProgressBar1.Maximum = Commands.Count
+        Me.Invoke(Sub() ProgressBar1.Maximum = Commands.Count)
         Dim count As Integer = 0
         For index As Integer = 0 To Commands.Count - 1
             If index = 4 Then
@@ -666,6 +676,7 @@ Public Class Tuner
             Button3.Text = "Start SuperPi Tweak"
         End If
         Timer1.Stop()
+        CheckClose()
     End Sub
 
 
@@ -685,11 +696,9 @@ Public Class Tuner
                         Dim removestring As String = "/numproc="
                         Dim test As String = ""
                         test = My.Computer.FileSystem.ReadAllText("C:\boot.ini")
-                        Dim position As Integer = test.IndexOf(removestring)
-                        ' Removes ten characters: "/numproc=" plus exactly one character after it.
-                        ' "/numproc=2" goes entirely, but a two-digit value such as "/numproc=12"
-                        ' leaves its last digit behind.
-                        test = test.Remove(position, removestring.Length + 1)
+                        Dim position As Integer = test.ToLower.IndexOf(removestring)
+                        ' Removes "/numproc=" and every digit after it, so "/numproc=12" goes entirely.
+                        test = test.Remove(position, removestring.Length + test.Substring(position + removestring.Length).TakeWhile(Function(c) Char.IsDigit(c)).Count)
                         Shell("attrib -r -s -h C:\boot.ini", vbHide, True)
                         My.Computer.FileSystem.WriteAllText("C:\boot.ini", test, False)
                     End If
@@ -704,8 +713,8 @@ Public Class Tuner
                         Dim test As String = ""
                         Shell("attrib -r -s -h C:\boot.ini", vbHide, True)
                         test = My.Computer.FileSystem.ReadAllText("C:\boot.ini")
-                        Dim position As Integer = test.IndexOf(removestring)
-                        test = test.Remove(position, removestring.Length + 1)
+                        Dim position As Integer = test.ToLower.IndexOf(removestring)
+                        test = test.Remove(position, removestring.Length + test.Substring(position + removestring.Length).TakeWhile(Function(c) Char.IsDigit(c)).Count)
                         Shell("attrib -r -s -h C:\boot.ini", vbHide, True)
                         My.Computer.FileSystem.WriteAllText("C:\boot.ini", test, False)
                     End If

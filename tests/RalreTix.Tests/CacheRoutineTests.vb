@@ -45,6 +45,7 @@ Partial Public Class TweakTests
                    tuner.CheckBox3.Checked = True
                    tuner.CheckBox4.Checked = True
                    tuner.NumericUpDown4.Value = 1
+                   IO.File.WriteAllText(wazza & "myfile", "old")
                    Dim madeBeforePrompt As Boolean = True
                    Dim shown As New Dictionary(Of String, Date)
                    Using answers As New Answers(Function(text)
@@ -81,7 +82,9 @@ Partial Public Class TweakTests
     <Fact>
     Public Sub CdtMakesMyfile4AndCopiesItWhileTheLastPromptBeeps()
         Ui.Run(Sub()
-                   Dim tuner As Tuner = RoutineTuner(2, 1)
+                   ' 683 MB makes a myfile4 beyond Integer's range.
+                   Dim tuner As Tuner = RoutineTuner(2, 683)
+                   IO.File.WriteAllText(wazza & "myfile4", "old")
                    Dim firstFiles As Boolean = False
                    Using answers As New Answers(Function(text)
                                                     If text = Prepare Then firstFiles = IO.File.Exists(wazza & "myfile3") And Not IO.File.Exists(wazza & "myfile4")
@@ -92,8 +95,8 @@ Partial Public Class TweakTests
                    End Using
                    Assert.True(firstFiles And beeping)
                    Assert.True(IO.Directory.Exists(wazza & "Wazza"))
-                   Assert.Equal({MiB, MiB, MiB, 3 * MiB}, {Size(wazza & "myfile"), Size(wazza & "myfile2"), Size(wazza & "myfile3"), Size(wazza & "myfile4")})
-                   Assert.Equal({3 * MiB, 3 * MiB}, {Size(superPi & "myfile4"), Size(wazza & "Wazza/myfile4")})
+                   Assert.Equal({683 * MiB, 683 * MiB, 683 * MiB, 2049 * MiB}, {Size(wazza & "myfile"), Size(wazza & "myfile2"), Size(wazza & "myfile3"), Size(wazza & "myfile4")})
+                   Assert.Equal({2049 * MiB, 2049 * MiB}, {Size(superPi & "myfile4"), Size(wazza & "Wazza/myfile4")})
                    Assert.Equal(tuner.ProgressBar1.Maximum, tuner.ProgressBar1.Value)
                End Sub)
     End Sub
@@ -102,6 +105,8 @@ Partial Public Class TweakTests
     Public Sub CdtIVCopiesTheWazzaFolderAroundThenBeepsAndCloses()
         Ui.Run(Sub()
                    Dim tuner As Tuner = RoutineTuner(3, 1)
+                   IO.Directory.CreateDirectory(wazza & "Wazza")
+                   IO.File.WriteAllText(wazza & "Wazza/myfile4", "old")
                    tuner.CheckBox3.Checked = True
                    Using answers As New Answers(Function(text) WhileBeeping(tuner, text))
                        Assert.True(Ui.RunLoop(tuner, AddressOf tuner.Button3.PerformClick))

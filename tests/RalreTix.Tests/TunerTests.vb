@@ -8,6 +8,9 @@ Public Class TunerTests
     Public Sub StartShowsCoresDrivesAndTheSavedOptions()
         Ui.Run(Sub()
                    MySettings.Default.PiFastAffinityBox = True
+                   ' Saved on a machine with more cores and drives than now.
+                   MySettings.Default.PiFastAffinity = Environment.ProcessorCount
+                   MySettings.Default.SPiPartDrive = IO.DriveInfo.GetDrives().Length
                    MySettings.Default.SSFormat = 1
                    MySettings.Default.SaveTab = 1
                    MySettings.Default.WazzaMethod = 2
@@ -19,11 +22,12 @@ Public Class TunerTests
                    Assert.Equal(IO.DriveInfo.GetDrives().Length, tuner.ComboBox4.Items.Count)
                    Assert.True(tuner.CheckBox1.Checked)
                    Assert.True(tuner.NumericUpDown1.Enabled)
+                   Assert.Equal(tuner.NumericUpDown1.Maximum, tuner.NumericUpDown1.Value)
+                   Assert.Equal(0, tuner.ComboBox3.SelectedIndex)
                    Assert.Equal(1, tuner.ComboBox1.SelectedIndex)
                    Assert.Equal(1, tuner.TabControl1.SelectedIndex)
                    Assert.Equal(2, tuner.ComboBox2.SelectedIndex)
-                   ' The method's default replaces the saved size, as Tuner_Load's comment says.
-                   Assert.Equal(617.1875D, tuner.NumericUpDown3.Value)
+                   Assert.Equal(5D, tuner.NumericUpDown3.Value)
                    tuner.Close()
                End Sub)
     End Sub
@@ -135,7 +139,7 @@ Public Class TunerTests
     End Sub
 
     <Fact>
-    Public Sub ScreenshotSavesTheScreenUnlessTheNameExists()
+    Public Sub ScreenshotSavesTheScreenUnlessTheNameExistsOrTheFolderIsCancelled()
         Dim parent As String = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "shots" & Guid.NewGuid().ToString("N"))).FullName
         Dim folder As String = IO.Directory.CreateDirectory(IO.Path.Combine(parent, "folder")).FullName
         Dim here As String = Environment.CurrentDirectory
@@ -143,16 +147,23 @@ Public Class TunerTests
                    Dim tuner As New Tuner()
                    tuner.Show()
                    tuner.TabControl1.SelectedTab = tuner.TabPage2
-                   tuner.FolderBrowserDialog1.SelectedPath = folder
                    Environment.CurrentDirectory = folder
+                   tuner.TextBox1.Text = "shot0"
+                   Using answers As New Answers(Function(text) "Cancel")
+                       tuner.Button4.PerformClick()
+                       Assert.Equal({"Browse For Folder"}, answers.Texts)
+                   End Using
+                   Assert.Equal("shot0", tuner.TextBox1.Text)
+                   Assert.Empty(IO.Directory.GetFileSystemEntries(folder))
+                   tuner.FolderBrowserDialog1.SelectedPath = folder
                    Using answers As New Answers()
                        For Each format As Integer In {1, 0}
-                           tuner.TextBox1.Text = "shot1"
+                           tuner.TextBox1.Text = "shot" & format
                            tuner.ComboBox1.SelectedIndex = format
                            tuner.Button4.PerformClick()
                        Next
                        ' Under Mono the file is named "folder\shot1.png" beside the folder.
-                       For Each saved As String In {folder & "\shot1.png", folder & "\shot1.jpg"}
+                       For Each saved As String In {folder & "\shot1.png", folder & "\shot0.jpg"}
                            Using image As New Bitmap(saved)
                                Assert.Equal(Screen.PrimaryScreen.Bounds.Size, image.Size)
                            End Using
