@@ -8,7 +8,7 @@ Imports System.Runtime.InteropServices
 Public Class Tuner
     Private Const SW_HIDE = 0
     Dim hWnd As Integer
-    Public Declare Function NtBeep Lib "kernel32" Alias "Beep" _
+    Public Declare Function Beep Lib "kernel32" _
      (ByVal FreqHz As Integer, _
       ByVal DurationMs As Integer) As Integer
     <DllImport("User32")> _
@@ -425,7 +425,7 @@ Public Class Tuner
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         ' Calls kernel32 Beep at 500 Hz for 200 ms; the call returns after the tone ends.
-        NtBeep(500, 200)
+        Beep(500, 200)
     End Sub
     '~~~~~~~~SuperPi~~~~~~~~~~~~~~~~~
     Dim CommandsWaz(3) As String
