@@ -88,7 +88,7 @@ Public Class Tuner
         ' Turns the chosen core index into a single-bit mask. Core 2 gives 2^2 = 4 (binary 100),
         ' so only that core runs the process. The index cannot exceed ProcessorCount - 1, which
         ' Tuner_Load sets as the maximum.
-        SetPriority("pifast41", Math.Pow(2, Convert.ToDouble(NumericUpDown1.Value)), CheckBox1.Checked, sender)
+        SetPriority("pifast41", Math.Pow(2, NumericUpDown1.Value), CheckBox1.Checked, sender)
         Dim processesByName As Process() = Process.GetProcessesByName("cmd")
         If processesByName.Count >= 1 Then
             ' Hides the main window of the first cmd process found, whichever console that is.
@@ -108,7 +108,7 @@ Public Class Tuner
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         sender.text = "Start SuperPi Tweak"
-        Dim ssTweak As Integer = SetPriority("super_pi_mod", Math.Pow(2, Convert.ToDouble(NumericUpDown2.Value)), CheckBox2.Checked, sender)
+        Dim ssTweak As Integer = SetPriority("super_pi_mod", Math.Pow(2, NumericUpDown2.Value), CheckBox2.Checked, sender)
         ' Index 0 means no cache routine, so the tweak finishes right away and may close the
         ' program.
         If ComboBox2.SelectedIndex = 0 Then
@@ -190,18 +190,8 @@ Public Class Tuner
     ''' callers recreate the file.
     ''' </summary>
     Private Function GetFileSize(ByVal MyFilePath As String) As Long
-        ' Declare local varible
         Try
-            Dim MyFileInfo As System.IO.FileInfo
-            Dim MyFileSize As Long
-            ' Create new FileInfo object.
-            MyFileInfo = New System.IO.FileInfo(MyFilePath)
-
-            ' Set MyFileSize to the length of the file.
-            MyFileSize = MyFileInfo.Length
-
-            ' Return MyFileSize
-            Return MyFileSize
+            Return New FileInfo(MyFilePath).Length
         Catch ex As Exception
 
         End Try
@@ -240,9 +230,6 @@ Public Class Tuner
         NumericUpDown1.Maximum = Environment.ProcessorCount - 1
         NumericUpDown2.Maximum = Environment.ProcessorCount - 1
         Label16.Text = Environment.ProcessorCount & " Cores"
-        NumericUpDown2.Maximum = Environment.ProcessorCount - 1
-        NumericUpDown1.Maximum = Environment.ProcessorCount - 1
-        NumericUpDown2.Maximum = Environment.ProcessorCount - 1
         ' The items are DriveInfo objects, so each ComboBox shows the drive name such as "C:\".
         ' The workers append file names directly to that text.
         ComboBox3.Items.AddRange(DriveInfo.GetDrives)
@@ -483,47 +470,47 @@ Public Class Tuner
             CommandsCDT(0) = "cmd /c mkdir " & Combo4 & "Wazza"
         End If
         If IO.File.Exists(Combo4 & "myfile") = True Then
-            If GetFileSize(Combo4 & "myfile") <> CLng(num3 * 1048576) Then
+            If GetFileSize(Combo4 & "myfile") <> num3 * 1048576 Then
                 IO.File.Delete(Combo4 & "myfile")
-                CommandsCDT(1) = "fsutil file createnew " & Combo4 & "myfile " & CLng(num3 * 1048576)
+                CommandsCDT(1) = "fsutil file createnew " & Combo4 & "myfile " & num3 * 1048576
             Else
                 CommandsCDT(1) = "cmd /c"
             End If
         Else
-            CommandsCDT(1) = "fsutil file createnew " & Combo4 & "myfile " & CLng(num3 * 1048576)
+            CommandsCDT(1) = "fsutil file createnew " & Combo4 & "myfile " & num3 * 1048576
         End If
         If IO.File.Exists(Combo4 & "myfile2") = True Then
             ' 647168000 is 617.1875 * 1048576, the CDT default size in MB. num3 holds that value
-            ' after Convert.ToInt32, i.e. 617, so CLng(num3 * 1048576) here is 646971392.
+            ' after Convert.ToInt32, i.e. 617, so num3 * 1048576 here is 646971392.
             If GetFileSize(Combo4 & "myfile2") <> 647168000 Then
                 IO.File.Delete(Combo4 & "myfile2")
-                CommandsCDT(2) = "fsutil file createnew " & Combo4 & "myfile2 " & CLng(num3 * 1048576)
+                CommandsCDT(2) = "fsutil file createnew " & Combo4 & "myfile2 " & num3 * 1048576
             Else
                 CommandsCDT(2) = "cmd /c"
             End If
         Else
-            CommandsCDT(2) = "fsutil file createnew " & Combo4 & "myfile2 " & CLng(num3 * 1048576)
+            CommandsCDT(2) = "fsutil file createnew " & Combo4 & "myfile2 " & num3 * 1048576
         End If
         If IO.File.Exists(Combo4 & "myfile3") = True Then
             If GetFileSize(Combo4 & "myfile3") <> 647168000 Then
                 IO.File.Delete(Combo4 & "myfile3")
-                CommandsCDT(3) = "fsutil file createnew " & Combo4 & "myfile3 " & CLng(num3 * 1048576)
+                CommandsCDT(3) = "fsutil file createnew " & Combo4 & "myfile3 " & num3 * 1048576
             Else
                 CommandsCDT(3) = "cmd /c"
             End If
         Else
-            CommandsCDT(3) = "fsutil file createnew " & Combo4 & "myfile3 " & CLng(num3 * 1048576)
+            CommandsCDT(3) = "fsutil file createnew " & Combo4 & "myfile3 " & num3 * 1048576
         End If
         If IO.File.Exists(Combo4 & "myfile4") = True Then
             ' 1941504000 is three times 647168000. The 3145728 multiplier is 3 MiB per MB of num3.
             If GetFileSize(Combo4 & "myfile4") <> 1941504000 Then
                 IO.File.Delete(Combo4 & "myfile4")
-                CommandsCDT(4) = "fsutil file createnew " & Combo4 & "myfile4 " & CLng(num3 * 3145728)
+                CommandsCDT(4) = "fsutil file createnew " & Combo4 & "myfile4 " & num3 * 3145728
             Else
                 CommandsCDT(4) = "cmd /c"
             End If
         Else
-            CommandsCDT(4) = "fsutil file createnew " & Combo4 & "myfile4 " & CLng(num3 * 3145728)
+            CommandsCDT(4) = "fsutil file createnew " & Combo4 & "myfile4 " & num3 * 3145728
         End If
         CommandsCDT(5) = "cmd /c copy /y " & Combo4 & "myfile4 " & Combo3
         CommandsCDT(6) = "cmd /c copy /y " & Combo3 & "myfile4 " & Combo4
@@ -567,44 +554,44 @@ Public Class Tuner
             Commands(1) = "cmd /c mkdir " & Combo4 & "Wazza2"
         End If
         If IO.File.Exists(Combo4 & "Wazza\myfile") = True Then
-            If GetFileSize(Combo4 & "Wazza\myfile") <> CLng(num3 * 1048576) Then
+            If GetFileSize(Combo4 & "Wazza\myfile") <> num3 * 1048576 Then
                 IO.File.Delete(Combo4 & "Wazza\myfile")
-                Commands(2) = "fsutil file createnew " & Combo4 & "Wazza\myfile " & CLng(num3 * 1048576)
+                Commands(2) = "fsutil file createnew " & Combo4 & "Wazza\myfile " & num3 * 1048576
             Else
                 Commands(2) = "cmd /c"
             End If
         Else
-            Commands(2) = "fsutil file createnew " & Combo4 & "Wazza\myfile " & CLng(num3 * 1048576)
+            Commands(2) = "fsutil file createnew " & Combo4 & "Wazza\myfile " & num3 * 1048576
         End If
         If IO.File.Exists(Combo4 & "Wazza\myfile2") = True Then
-            If GetFileSize(Combo4 & "Wazza\myfile2") <> CLng(num3 * 1048576) Then
+            If GetFileSize(Combo4 & "Wazza\myfile2") <> num3 * 1048576 Then
                 IO.File.Delete(Combo4 & "Wazza\myfile2")
-                Commands(3) = "fsutil file createnew " & Combo4 & "Wazza\myfile2 " & CLng(num3 * 1048576)
+                Commands(3) = "fsutil file createnew " & Combo4 & "Wazza\myfile2 " & num3 * 1048576
             Else
                 Commands(3) = "cmd /c"
             End If
         Else
-            Commands(3) = "fsutil file createnew " & Combo4 & "Wazza\myfile2 " & CLng(num3 * 1048576)
+            Commands(3) = "fsutil file createnew " & Combo4 & "Wazza\myfile2 " & num3 * 1048576
         End If
         If IO.File.Exists(Combo4 & "Wazza\myfile3") = True Then
-            If GetFileSize(Combo4 & "Wazza\myfile3") <> CLng(num3 * 1048576) Then
+            If GetFileSize(Combo4 & "Wazza\myfile3") <> num3 * 1048576 Then
                 IO.File.Delete(Combo4 & "Wazza\myfile3")
-                Commands(4) = "fsutil file createnew " & Combo4 & "Wazza\myfile3 " & CLng(num3 * 1048576)
+                Commands(4) = "fsutil file createnew " & Combo4 & "Wazza\myfile3 " & num3 * 1048576
             Else
                 Commands(4) = "cmd /c"
             End If
         Else
-            Commands(4) = "fsutil file createnew " & Combo4 & "Wazza\myfile3 " & CLng(num3 * 1048576)
+            Commands(4) = "fsutil file createnew " & Combo4 & "Wazza\myfile3 " & num3 * 1048576
         End If
         If IO.File.Exists(Combo4 & "Wazza\myfile4") = True Then
-            If GetFileSize(Combo4 & "Wazza\myfile4") <> CLng(num3 * 3145728) Then
+            If GetFileSize(Combo4 & "Wazza\myfile4") <> num3 * 3145728 Then
                 IO.File.Delete(Combo4 & "Wazza\myfile4")
-                Commands(5) = "fsutil file createnew " & Combo4 & "Wazza\myfile4 " & CLng(num3 * 3145728)
+                Commands(5) = "fsutil file createnew " & Combo4 & "Wazza\myfile4 " & num3 * 3145728
             Else
                 Commands(5) = "cmd /c"
             End If
         Else
-            Commands(5) = "fsutil file createnew " & Combo4 & "Wazza\myfile4 " & CLng(num3 * 3145728)
+            Commands(5) = "fsutil file createnew " & Combo4 & "Wazza\myfile4 " & num3 * 3145728
         End If
         ' xcopy /e copies subfolders including empty ones, /i treats the destination as a folder,
         ' and /h includes hidden and system files.
@@ -635,7 +622,7 @@ Public Class Tuner
         ' The stabilization prompt and the wait happen only when the close option is on. That is
         ' why CheckBox4 is enabled only together with CheckBox3.
         If CheckBox3.Checked = True Then
-            Dim Ok As MsgBoxResult = MsgBox("Program will now run stabilization" & Chr(13) & _
+            MsgBox("Program will now run stabilization" & Chr(13) & _
                    "Period of " & Me.NumericUpDown4.Value & " Seconds" & Chr(13) & _
                    "Click OK and Please Wait...", MsgBoxStyle.OkOnly)
             If CheckBox4.Checked = True Then
