@@ -24,9 +24,9 @@ Public Class Tuner
             MsgBox(imageName + " not Started!")
             Return 0
         End If
-        Dim OS As Process() = Process.GetProcesses()
+        Dim allProcesses As Process() = Process.GetProcesses()
 
-        For Each o As Process In OS
+        For Each o As Process In allProcesses
             ' Every process, including this program and the benchmark itself, is lowered first.
             ' The target is raised to RealTime afterwards, so this order must stay. Processes that
             ' refuse the change throw, and the exception is ignored.
@@ -681,13 +681,13 @@ Public Class Tuner
                     If bootini.ToLower.Contains("numproc") Then
                         Shell("attrib -r -s -h C:\boot.ini", vbHide, True)
                         Dim removestring As String = "/numproc="
-                        Dim test As String = ""
-                        test = My.Computer.FileSystem.ReadAllText("C:\boot.ini")
-                        Dim position As Integer = test.ToLower.IndexOf(removestring)
+                        Dim bootiniText As String = ""
+                        bootiniText = My.Computer.FileSystem.ReadAllText("C:\boot.ini")
+                        Dim position As Integer = bootiniText.ToLower.IndexOf(removestring)
                         ' Removes "/numproc=" and every digit after it, so "/numproc=12" goes entirely.
-                        test = test.Remove(position, removestring.Length + test.Substring(position + removestring.Length).TakeWhile(Function(c) Char.IsDigit(c)).Count)
+                        bootiniText = bootiniText.Remove(position, removestring.Length + bootiniText.Substring(position + removestring.Length).TakeWhile(Function(c) Char.IsDigit(c)).Count)
                         Shell("attrib -r -s -h C:\boot.ini", vbHide, True)
-                        My.Computer.FileSystem.WriteAllText("C:\boot.ini", test, False)
+                        My.Computer.FileSystem.WriteAllText("C:\boot.ini", bootiniText, False)
                     End If
                     ' bootcfg /raw /a appends the switch to boot entry 1 and does not wait for the
                     ' command to finish.
@@ -697,13 +697,13 @@ Public Class Tuner
                     Shell("attrib -r -s -h C:\boot.ini", vbHide, True)
                     If contents.ToLower.Contains("numproc") Then
                         Dim removestring As String = "/numproc="
-                        Dim test As String = ""
+                        Dim bootiniText As String = ""
                         Shell("attrib -r -s -h C:\boot.ini", vbHide, True)
-                        test = My.Computer.FileSystem.ReadAllText("C:\boot.ini")
-                        Dim position As Integer = test.ToLower.IndexOf(removestring)
-                        test = test.Remove(position, removestring.Length + test.Substring(position + removestring.Length).TakeWhile(Function(c) Char.IsDigit(c)).Count)
+                        bootiniText = My.Computer.FileSystem.ReadAllText("C:\boot.ini")
+                        Dim position As Integer = bootiniText.ToLower.IndexOf(removestring)
+                        bootiniText = bootiniText.Remove(position, removestring.Length + bootiniText.Substring(position + removestring.Length).TakeWhile(Function(c) Char.IsDigit(c)).Count)
                         Shell("attrib -r -s -h C:\boot.ini", vbHide, True)
-                        My.Computer.FileSystem.WriteAllText("C:\boot.ini", test, False)
+                        My.Computer.FileSystem.WriteAllText("C:\boot.ini", bootiniText, False)
                     End If
                 End If
             Else
