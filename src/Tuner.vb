@@ -522,7 +522,6 @@ Public Class Tuner
         CommandsCDT(12) = "cmd /c copy /y " & Combo4 & "myfile4 " & Combo3
         CommandsCDT(13) = "cmd /c copy /y " & Combo4 & "myfile4 " & Combo3
         CommandsCDT(14) = "cmd /c copy /y " & Combo4 & "myfile4 " & Combo3
-        Me.Invoke(Sub() ProgressBar1.Maximum = CommandsCDT.Count)
         Dim count As Integer = 0
         For index As Integer = 0 To CommandsCDT.Count - 1
             ' In the CDT routines the prompt comes before step 4, after the folder and the first
@@ -604,7 +603,6 @@ Public Class Tuner
         Commands(12) = "cmd /c xcopy /y " & Combo3 & "Wazza " & Combo4 & "Wazza /e /i /h"
         Commands(13) = "cmd /c xcopy /y " & Combo3 & "Wazza " & Combo4 & "Wazza /e /i /h"
         Commands(14) = "cmd /c xcopy /y " & Combo3 & "Wazza " & Combo4 & "Wazza /e /i /h"
-        Me.Invoke(Sub() ProgressBar1.Maximum = Commands.Count)
         Dim count As Integer = 0
         For index As Integer = 0 To Commands.Count - 1
             If index = 4 Then
